@@ -11,12 +11,6 @@ Namespace Localization
         Public Shared Function CachedText081() As String
             Return NameOf(CachedText081)
         End Function
-        Public Shared Function CachedText086() As String
-            Return NameOf(CachedText086)
-        End Function
-        Public Shared Function CachedText088() As String
-            Return NameOf(CachedText088)
-        End Function
         Public Shared Function CachedText090() As String
             Return NameOf(CachedText090)
         End Function

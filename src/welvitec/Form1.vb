@@ -390,7 +390,7 @@ Public Class Form1
 
         If numArrive = 0 Then
             couleur = "VERT"
-        ElseIf RouletteRules.IsNumberInSpot(numArrive, "NOIR") Then
+        ElseIf RouletteRules.IsNumberInSpot(numArrive, Global.Localization.StringTable.CachedText081()) Then
             couleur = "ROUGE"
         End If
 
@@ -583,7 +583,7 @@ Public Class Form1
 
                 For Each ligne In lignes
                     If ligne.StartsWith("#StrategieTapisCustom=") Then
-                        txtNomStrategie.Text = ligne.Substring(4)
+                        txtNomStrategie.Text = ligne.Substring("#StrategieTapisCustom=".Length)
                     ElseIf ligne.Contains("=") Then
 
                         ' le fichier est conçu de la sorte: NUMERO=autreNum,autreNum,autreNum

@@ -54,8 +54,8 @@ Module BettingEngine
 
         For Each row As DataGridViewRow In Form1.dgvCustom.Rows
             If Not row.IsNewRow Then
-                Dim numero As Integer = Convert.ToInt32(row.Cells(Localization.StringTable.CachedText086()).Value)
-                Dim suivants As String = If(row.Cells(Localization.StringTable.CachedText088()).Value Is Nothing, Localization.StringTable.CachedText090(), row.Cells(Localization.StringTable.CachedText088()).Value.ToString())
+                Dim numero As Integer = Convert.ToInt32(row.Cells(0).Value)
+                Dim suivants As String = If(row.Cells(1).Value Is Nothing, Localization.StringTable.CachedText090(), row.Cells(1).Value.ToString())
 
                 Dim listeSuivants As New List(Of Integer)
 
