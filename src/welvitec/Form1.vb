@@ -588,7 +588,8 @@ Public Class Form1
 
                         ' le fichier est conçu de la sorte: NUMERO=autreNum,autreNum,autreNum
                         Dim parties = ligne.Split("="c)
-                        Dim clef As Integer = Integer.Parse(parties(0)) ' le numéro qui est dans la ligne
+                        Dim clef As Integer ' le numéro qui est dans la ligne
+                        If Not Integer.TryParse(parties(0), clef) Then Continue For ' les clefs non numériques sont ignorées
                         Dim listeDependants As New List(Of Integer)
 
                         ' A line such as "7=" gives 7 an empty list.
