@@ -77,7 +77,7 @@ Public Module ModuleLicence
                 Dim data As New NameValueCollection()
                 data(Localization.StringTable.CachedText262()) = nom.Trim()
                 data(Localization.StringTable.CachedText263()) = prenom.Trim()
-                data(Localization.StringTable.CachedText264()) = email.Trim()   ' ✅ email ajouté ici
+                data(Localization.StringTable.CachedText264()) = email.Trim()
                 data(Localization.StringTable.CachedText265()) = hardwareID.Trim()
                 data(Localization.StringTable.CachedText147()) = appName.Trim().ToLower()
 

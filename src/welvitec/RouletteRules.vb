@@ -10,8 +10,8 @@ Public Class RouletteRules
         Public Property Ecart As Integer = 0
         Public Property Frequence As Integer = 0
     End Class
-    Public Shared DicoStats As New Dictionary(Of String, RouletteRules.StatistiqueNumero)
-    Public Shared DicoStatsBlackliste As New Dictionary(Of String, RouletteRules.StatistiqueNumero)
+    Public Shared DicoStats As New Dictionary(Of String, StatistiqueNumero)
+    Public Shared DicoStatsBlackliste As New Dictionary(Of String, StatistiqueNumero)
 
     Public Shared DicoSnapshotsGain As New Dictionary(Of String, Integer)
     Public Shared HistoriqueChronologique As New List(Of Integer)
@@ -133,10 +133,7 @@ Public Class RouletteRules
         {Localization.StringTable.CachedText221(), 1},
         {Localization.StringTable.CachedText222(), 1}
     }
-    ' ============================================================================
-    ' 3. AJOUT DES RÈGLES COMPLÈTES (TOUTES LES SPÉCIFICATIONS ✅)
-    ' ============================================================================
-    Public Shared ReadOnly ChancesAutorisees As New HashSet(Of String) From { ' Chances de table ✅
+    Public Shared ReadOnly ChancesAutorisees As New HashSet(Of String) From { ' Chances de table
         Localization.StringTable.CachedText081(),
         Localization.StringTable.CachedText158(),
         Localization.StringTable.CachedText159(),
@@ -273,13 +270,13 @@ Public Class RouletteRules
         DicoStatsBlackliste.Clear()
         DicoSnapshotsGain.Clear()
 
-        ' 1. Initialisation Normale (0-36) via Dictionary simple
+        ' Numéros simples (0-36)
         For i As Integer = 0 To 36
             ' Keys are the plain decimal text "0" to "36", which the lookups in
             ' EnregistrerNouveauTirage and GetEcartActuel rely on.
             DicoStats(i.ToString()) = New StatistiqueNumero With {.Numero = i.ToString()}
         Next
-        For Each paire In RouletteRules.Spots
+        For Each paire In Spots
             ' Lowercased so the key matches what EnregistrerNouveauTirage and the gap table use;
             ' the indexer overwrites, so repeated calls reset every group's count to 0.
             Dim nomBlack As String = paire.Key.ToLower()
@@ -292,23 +289,18 @@ Public Class RouletteRules
     ''' the group frequencies.
     ''' </summary>
     Public Shared Sub EnregistrerNouveauTirage(numeroSortant As Integer)
-        ' --- 2. ENREGISTREMENT HISTORIQUE ---
-
-        ' A. La Chronologie (Essentielle pour avancer_recul)
+        ' La chronologie
         HistoriqueChronologique.Add(numeroSortant)
 
-        ' B. Sécurité (Normalement déjà fait par Init au démarrage)
+        ' Sécurité : les statistiques sont créées si elles ne le sont pas encore
         If DicoStats.Count = 0 OrElse DicoStatsBlackliste.Count = 0 Then
             InitialiserDicoStats()
         End If
 
         Dim numSortantStr As String = numeroSortant.ToString()
 
-        ' --- C. MISE A JOUR DES STATS NUMERIQUES ---
-
-        ' Normal (0-36) : Itération Simple
-        ' On utilise 'For i' car on connaît exactement la limite (36)
-        Dim clef As String ' <--- Définie une seule fois ici
+        ' Numéros simples (0-36)
+        Dim clef As String
 
         ' Every number that did not come up ages by one spin. Example: if 17 comes up, 17 gets
         ' Ecart 0 and Frequence + 1, and the other 36 numbers get Ecart + 1. A value outside 0-36
@@ -326,8 +318,7 @@ Public Class RouletteRules
             End If
         Next
 
-        ' Blackliste : Via Enumerable.Contains
-        ' On garde 'For Each' car on ne connait pas la taille du dictionnaire Spots à l'avance
+        ' Groupes de Spots
         For Each kvp In Spots
             If kvp.Value.Contains(numeroSortant) Then
                 Dim cleBlack = kvp.Key.ToLower()
