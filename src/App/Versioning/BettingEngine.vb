@@ -21,13 +21,13 @@ Module BettingEngine
             CurrentNumbers = {}
         End If
 
-        For Each premiereVal As Integer In CurrentNumbers
+        For Each numero As Integer In CurrentNumbers
 
-            If premiereVal >= 0 AndAlso Not PlayedNumbers.Contains(premiereVal) Then
+            If numero >= 0 AndAlso Not PlayedNumbers.Contains(numero) Then
                 If PlayedNumbers.Count >= Form1.nbTableauPlein Then
                     Exit For
                 End If
-                PlayedNumbers.Add(premiereVal)
+                PlayedNumbers.Add(numero)
             End If
         Next
     End Sub
@@ -74,21 +74,21 @@ Module BettingEngine
 
     End Sub
 
-    Public Function ComputeStake(nb_mise As Integer, Miseinitiale As Integer, GainInitial As Integer, EllargirDe As Integer) As Integer
-        Dim avant = nb_mise
-        While (nb_mise * Miseinitiale + GainInitial) / (nb_mise * EllargirDe) >= 0.99999
-            nb_mise = nb_mise + avant
+    Public Function ComputeStake(mise As Integer, nbNumerosJoues As Integer, cumulMises As Integer, rapport As Integer) As Integer
+        Dim pas = mise
+        While (mise * nbNumerosJoues + cumulMises) / (mise * rapport) >= 0.99999
+            mise = mise + pas
         End While
 
-        CurrentStake = nb_mise
-        Dim calc As Integer = (CurrentStake * EllargirDe) - GainInitial - (Miseinitiale * CurrentStake)
+        CurrentStake = mise
+        Dim gainNet As Integer = (CurrentStake * rapport) - cumulMises - (nbNumerosJoues * CurrentStake)
 
-        While calc < 1
-            CurrentStake = CurrentStake + avant
-            calc = (CurrentStake * EllargirDe) - GainInitial - (Miseinitiale * CurrentStake)
+        While gainNet < 1
+            CurrentStake = CurrentStake + pas
+            gainNet = (CurrentStake * rapport) - cumulMises - (nbNumerosJoues * CurrentStake)
         End While
 
-        Form1.miseCumulee = Form1.miseCumulee + CurrentStake * Miseinitiale
+        Form1.miseCumulee = Form1.miseCumulee + CurrentStake * nbNumerosJoues
         Form1.lblMiseCumulée.Text = Form1.miseCumulee.ToString
         Return CurrentStake
     End Function
