@@ -153,7 +153,7 @@ Public Class Form1
 
         AfficherLeNumero(numUtilisateur)
 
-        Dim nxJeu As Integer = 0
+        Dim miseEnCours As Integer = 0
 
         ' Associated numbers are only added here while no series is running. During a series they
         ' are added in the losing branch instead, after the win check, so a winning number never
@@ -172,7 +172,7 @@ Public Class Form1
             If (ecartJeuEnCours < (ecartJeuDemande - 1)) Then
                 ' These early exits skip the final refresh at the end, so the alert list is
                 ' refreshed before leaving.
-                afficheAlerte(nxJeu)
+                afficheAlerte(miseEnCours)
                 ecartJeuEnCours += 1
                 lblnotification.Text = "Ecart de jeu en cours n°" & ecartJeuEnCours
                 Exit Sub
@@ -186,9 +186,9 @@ Public Class Form1
                 ' keeps the series running and increases the stake.
                 If (BettingEngine.RemoveNumber(numUtilisateur)) Then
                     ' numéro gagnant : levée de la mise
-                    afficheAlerte(nxJeu)
+                    afficheAlerte(miseEnCours)
                     lblnotification.Text = "Gagnant :" & numUtilisateur
-                    System.Windows.Forms.MessageBox.Show("Winnant:" & numUtilisateur & vbNewLine & "Nouveau jeu demandé", "Won", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Winnant:" & numUtilisateur & vbNewLine & "Nouveau jeu demandé", "Won", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 
                     ' fermeture de la mise 
@@ -200,7 +200,7 @@ Public Class Form1
 
                     If (ecartJeuEnCours < (ecartJeuDemande - 1)) Then
                         jeuEnCours = False
-                        afficheAlerte(nxJeu)
+                        afficheAlerte(miseEnCours)
                         ecartJeuEnCours += 1
                         lblnotification.Text = "Ecart de jeu en cours n°" & ecartJeuEnCours
                         Exit Sub
@@ -215,39 +215,39 @@ Public Class Form1
                         lblnotification.Text = "Jeu en standBy..."
 
                     Else
-                        nxJeu = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
+                        miseEnCours = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
                     End If
 
                 Else
                     ' numéro pas gagnant : la mise continue
-                    afficheAlerte(nxJeu)
+                    afficheAlerte(miseEnCours)
 
                     BettingEngine.AddNumbersFromAssociation(numUtilisateur) 'ajout des numéros éventuels dans le volet stratégique 
 
-                    nxJeu = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
-                    lblnotification.Text = "Stratégie respectée(" + BettingEngine.PlayedNumbers.Count.ToString() + " numéros choisis) / Mise(s) en cours:" & nxJeu & Global.Localization.StringTable.CachedText077()
+                    miseEnCours = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
+                    lblnotification.Text = "Stratégie respectée(" + BettingEngine.PlayedNumbers.Count.ToString() + " numéros choisis) / Mise(s) en cours:" & miseEnCours & Global.Localization.StringTable.CachedText077()
 
                 End If
 
 
             Else ' -- jeu pas encore démarré
                 jeuEnCours = True
-                nxJeu = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
-                lblnotification.Text = "Stratégie respectée(" + BettingEngine.PlayedNumbers.Count.ToString() + " numéros choisis) / Mise(s) en cours:" & nxJeu & Global.Localization.StringTable.CachedText077()
+                miseEnCours = BettingEngine.ComputeStake(1, BettingEngine.PlayedNumbers.Count, miseCumulee, 36)
+                lblnotification.Text = "Stratégie respectée(" + BettingEngine.PlayedNumbers.Count.ToString() + " numéros choisis) / Mise(s) en cours:" & miseEnCours & Global.Localization.StringTable.CachedText077()
             End If
         Else
             ' si le nombre de numeros choisis est trop court pour lancer un nouveau volet strategique
             jeuEnCours = False
-            afficheAlerte(nxJeu)
+            afficheAlerte(miseEnCours)
             BettingEngine.AddNumbersFromAssociation(numUtilisateur) 'ajout des numéros éventuels dans le volet stratégique 
             lblnotification.Text = "Jeu en standBy..."
         End If
         ' This final refresh shows numbers added after the earlier afficheAlerte calls, as in the
         ' losing and standby branches.
-        afficheAlerte(nxJeu)
+        afficheAlerte(miseEnCours)
     End Sub
 
-    Private Sub afficheAlerte(nextcaseatoplay As Integer)
+    Private Sub afficheAlerte(miseEnCours As Integer)
         listBoxAlertes.Items.Clear()
 
         For Each num As Integer In BettingEngine.PlayedNumbers
@@ -340,10 +340,9 @@ Public Class Form1
 
 
         ' Rangée de 1 à 12 ?
-        Dim yRowNorm As Double = yRel
         ' This is 0.88 / 12, meaning the 12 rows share the height from 0.10 to 0.98.
-        Dim CaseOffset As Double = 0.07333333333333333 'hauteur relative d'une rangée
-        Dim yRowIndex As Integer = CInt(Math.Floor(((yRowNorm - 0.1) / (CaseOffset)))) ' 0.1 = début de la première rangée
+        Dim hauteurRangee As Double = 0.07333333333333333 'hauteur relative d'une rangée
+        Dim yRowIndex As Integer = CInt(Math.Floor((yRel - 0.1) / hauteurRangee)) ' 0.1 = début de la première rangée
         ' Clicks between 0.98 and 0.99 would give row 12, so the index is clamped to the last row.
         If yRowIndex > 11 Then yRowIndex = 11
         If yRowIndex < 0 Then yRowIndex = 0
